@@ -206,7 +206,7 @@ Partial Class BM
         Me.TBBatch.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.TBBatch.Size = New System.Drawing.Size(576, 345)
         Me.TBBatch.TabIndex = 5
-        Me.TBBatch.Text = "C:\>"
+        Me.TBBatch.Text = ""
         Me.TBBatch.WordWrap = False
         '
         'Splitter1
