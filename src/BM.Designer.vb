@@ -202,7 +202,7 @@ Partial Class BM
         Me.TBBatch.Location = New System.Drawing.Point(0, 56)
         Me.TBBatch.Multiline = True
         Me.TBBatch.Name = "TBBatch"
-        Me.TBBatch.ReadOnly = True
+        Me.TBBatch.ReadOnly = False
         Me.TBBatch.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.TBBatch.Size = New System.Drawing.Size(576, 345)
         Me.TBBatch.TabIndex = 5

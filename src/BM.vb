@@ -430,13 +430,13 @@ Public Class BM
     Private Sub MnuHeure2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuHeure2.Click
         If Me.ActiveControl.Name = "TBBatch" Or Me.ActiveControl.Name = "RecT" Then
             Dim tmp As TextBox = Me.ActiveControl
-            tmp.SelectedText = Format(Now(), "HHmm")
+            tmp.SelectedText = Format(Now(), "HHmmss")
         End If
     End Sub
     Private Sub MnuHeure3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuHeure3.Click
         If Me.ActiveControl.Name = "TBBatch" Or Me.ActiveControl.Name = "RecT" Then
             Dim tmp As TextBox = Me.ActiveControl
-            tmp.SelectedText = Format(Now(), "HHmmss")
+            tmp.SelectedText = Format(Now(), "HHmm")
         End If
     End Sub
 

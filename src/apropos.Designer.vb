@@ -26,6 +26,7 @@ Partial Class apropos
         '
         'BtnOk
         '
+        Me.BtnOk.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.BtnOk.Location = New System.Drawing.Point(197, 88)
         Me.BtnOk.Name = "BtnOk"
         Me.BtnOk.Size = New System.Drawing.Size(75, 23)

@@ -1,5 +1,6 @@
 ' Tests of the main window, driven through BM as the program joins it, against schemas
 ' written to a folder of their own.
+<Timeout(30000)>
 Public Class BMTests
 
     Private Dossier As String
@@ -35,6 +36,32 @@ Public Class BMTests
         Next
     End Sub
 
+    ' Answers the next dialog that opens over the window from a timer, as a user would.
+    Private Sub Repondre(ByVal Reponse As Action(Of Form))
+        Dim T As New Timer With {.Interval = 100}
+        AddHandler T.Tick, Sub()
+                               For Each D As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                   If D IsNot F AndAlso D.Visible Then
+                                       T.Stop()
+                                       Reponse(D)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        T.Start()
+    End Sub
+
+    ' The option control of the given name and rank, in panel order.
+    Private Function Controle(ByVal Nom As String, Optional ByVal Rang As Integer = 0) As Control
+        Return F.POptions.Controls.Cast(Of Control).Where(Function(C) C.Name = Nom).ElementAt(Rang)
+    End Function
+
+    ' A schema with two check boxes (the second checked by default) and two text fields.
+    Private Sub SchemaDir()
+        Schema("d.bsch", "DIR", "Liste", "dir", "c" & vbTab & "/S" & vbTab & "Sous" & vbTab, "c" & vbTab & "/B" & vbTab & "Bref" & vbTab & "c",
+               "t" & vbTab & vbTab & "Chemin" & vbTab, "t" & vbTab & "/A:" & vbTab & "Attributs" & vbTab)
+    End Sub
+
     <Test> Public Sub ListsTheBschFilesOfItsFolder()
         Schema("a.bsch", "A", "Premier", "cmda")
         Schema("b.BSCH", "B", "Second", "cmdb")
@@ -62,6 +89,159 @@ Public Class BMTests
         Assert.IsFalse(DirectCast(F.POptions.Controls(0), CheckBox).Checked)
         Assert.AreEqual(Color.Red, F.POptions.Controls(0).ForeColor)
         StringAssert.Contains("Aucune description", F.RTBDesc.Text)
+    End Sub
+
+    <Test> Public Sub AddWritesTheCommandAndKeepsTheValuesForNextTime()
+        SchemaDir()
+        Schema("e.bsch", "E", "Autre", "echo")
+        Montrer()
+        Choisir("DIR")
+        F.CBMasque.Checked = True
+        DirectCast(Controle("RecC", 0), CheckBox).Checked = True
+        DirectCast(Controle("RecC", 1), CheckBox).Checked = False
+        Controle("RecT", 0).Text = "C:\My Files"
+        F.BTNAjouter.PerformClick()
+        Assert.AreEqual("@dir /S ""C:\My Files""", F.TBBatch.Text)
+        Assert.AreEqual("""C:\My Files""", Controle("RecT", 0).Text)
+        Using Clef = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\CalteVia\BatchMaker\" & Path.GetFileName(Dossier) & "\d.bsch")
+            Assert.AreEqual(1, Clef.GetValue("/S"))
+            Assert.AreEqual(0, Clef.GetValue("/B"))
+            Assert.AreEqual("""C:\My Files""", Clef.GetValue("2"))
+            Assert.AreEqual("", Clef.GetValue("/A:3"))
+        End Using
+        Choisir("E")
+        Choisir("DIR")
+        Assert.IsTrue(DirectCast(Controle("RecC", 0), CheckBox).Checked)
+        Assert.IsFalse(DirectCast(Controle("RecC", 1), CheckBox).Checked)
+        Assert.AreEqual("""C:\My Files""", Controle("RecT", 0).Text)
+    End Sub
+
+    <Test> Public Sub AddInsertsAtTheEndOfTheCaretLine()
+        SchemaDir()
+        Montrer()
+        Choisir("DIR")
+        DirectCast(Controle("RecC", 1), CheckBox).Checked = False
+        F.TBBatch.Text = "a" & vbCrLf & "b"
+        F.TBBatch.SelectionStart = 0
+        F.BTNAjouter.PerformClick()
+        Assert.AreEqual("a" & vbCrLf & "dir" & vbCrLf & "b", F.TBBatch.Text)
+        ' Without Retour the command follows the text; a value of quotes only adds nothing.
+        F.CBRetour.Checked = False
+        F.TBBatch.Text = "x"
+        Controle("RecT", 1).Text = """"""
+        F.BTNAjouter.PerformClick()
+        Assert.AreEqual("xdir", F.TBBatch.Text)
+        ' With Retour, a script that ends with a line feed gets no new one.
+        F.CBRetour.Checked = True
+        F.TBBatch.Text = "x" & vbCrLf
+        F.TBBatch.SelectionStart = 3
+        F.BTNAjouter.PerformClick()
+        Assert.AreEqual("x" & vbCrLf & "dir", F.TBBatch.Text)
+    End Sub
+
+    <Test> Public Sub TheEditorTakesTypingDropsAndKeepsTheStatusBar()
+        Schema("d.bsch", "D", "Liste", "dir", "t" & vbTab & "/A:" & vbTab & "Attributs" & vbTab)
+        Montrer()
+        Choisir("D")
+        F.TBBatch.Focus()
+        ' A key typed in the editor reaches it as a character message.
+        Dim Touche As Message = Message.Create(F.TBBatch.Handle, &H102, New IntPtr(AscW("a"c)), IntPtr.Zero)
+        GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TBBatch, {Touche})
+        Assert.AreEqual("a", F.TBBatch.Text)
+        F.TBBatch.Text = "l1" & vbCrLf & "l2"
+        Assert.AreEqual("Ligne 1/2", F.StatBar.Panels(0).Text)
+        Assert.AreEqual("6 octets", F.StatBar.Panels(1).Text)
+        F.TBBatch.Select(F.TBBatch.Text.Length, 0)
+        Dim Depot As New DataObject(DataFormats.FileDrop, New String() {"/a b", "/c"})
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TBBatch, {New DragEventArgs(Depot, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+        Assert.AreEqual("l1" & vbCrLf & "l2/a b /c", F.TBBatch.Text)
+        ' Enter clicks Add outside the editor, and types a new line in it.
+        Controle("RecT").Focus()
+        Assert.AreSame(F.BTNAjouter, F.AcceptButton)
+        F.TBBatch.Focus()
+        Assert.IsNull(F.AcceptButton)
+    End Sub
+
+    <Test> Public Sub FileSaveFallsBackToSaveAsAndOpenReadsTheFileBack()
+        Dim Script As String = Path.Combine(Dossier, "s.cmd")
+        Montrer()
+        F.TBBatch.Text = "echo 1" & vbCrLf & "echo 2"
+        F.SFD.InitialDirectory = Dossier
+        Repondre(Sub(D)
+                     D.ActiveControl.Text = Script
+                     D.AcceptButton.PerformClick()
+                 End Sub)
+        F.MnuEnregistrer.PerformClick()
+        Assert.AreEqual("echo 1" & vbCrLf & "echo 2", File.ReadAllText(Script))
+        Assert.AreEqual("BatchMaker (" & Script & ")", F.Text)
+        ' Now that the script has a file, Save writes to it without a dialog.
+        F.TBBatch.Text = "echo 3"
+        F.MnuEnregistrer.PerformClick()
+        Assert.AreEqual("echo 3", File.ReadAllText(Script))
+        File.WriteAllText(Script, "un" & vbLf & "deux")
+        Repondre(Sub(D) D.AcceptButton.PerformClick())
+        F.MnuOuvrir.PerformClick()
+        Assert.AreEqual("un" & vbCrLf & "deux", F.TBBatch.Text)
+    End Sub
+
+    <Test> Public Sub FileNewClearsTheScriptOnlyAfterConfirmation()
+        Montrer()
+        F.TBBatch.Text = "echo"
+        F.SFD.FileName = Path.Combine(Dossier, "s.cmd")
+        Repondre(Sub(D) D.CancelButton.PerformClick())
+        F.MnuNouveau.PerformClick()
+        Assert.AreEqual("echo", F.TBBatch.Text)
+        Repondre(Sub(D) D.AcceptButton.PerformClick())
+        F.MnuNouveau.PerformClick()
+        Assert.AreEqual("", F.TBBatch.Text)
+        Assert.AreEqual("", F.SFD.FileName)
+    End Sub
+
+    <Test> Public Sub FileQuitClosesTheWindow()
+        Montrer()
+        F.MnuQuitter.PerformClick()
+        Assert.IsTrue(F.IsDisposed)
+    End Sub
+
+    <Test> Public Sub InsertPutsTimesDatesAndPathsWhereTheFocusIs()
+        Dim Programme As String = Path.Combine(Dossier, "p r.exe")
+        File.WriteAllText(Programme, "")
+        Schema("d.bsch", "D", "Liste", "dir", "t" & vbTab & "/A:" & vbTab & "Attributs" & vbTab)
+        Montrer()
+        Choisir("D")
+        F.ActiveControl = F.TBBatch
+        F.MnuHeure2.PerformClick()
+        F.TBBatch.SelectedText = " "
+        F.MnuHeure3.PerformClick()
+        StringAssert.IsMatch("^\d{6} \d{4}$", F.TBBatch.Text)
+        F.TBBatch.SelectedText = " "
+        F.OFDAcc.InitialDirectory = Dossier
+        F.OFDAcc.FileName = Programme
+        Repondre(Sub(D) D.AcceptButton.PerformClick())
+        F.MnuChemAcc.PerformClick()
+        StringAssert.EndsWith(" """ & Programme & """", F.TBBatch.Text)
+        ' In an option field, the path replaces the whole text and a date goes in at the caret.
+        Dim Champ As Control = Controle("RecT")
+        Champ.Text = "x"
+        F.ActiveControl = Champ
+        Repondre(Sub(D) D.AcceptButton.PerformClick())
+        F.MnuChemAcc.PerformClick()
+        Assert.AreEqual("""" & Programme & """", Champ.Text)
+        Champ.Text = ""
+        F.MnuDate6.PerformClick()
+        Assert.AreEqual(Format(Now(), "yyMMdd"), Champ.Text)
+    End Sub
+
+    <Test> Public Sub AboutShowsTheVersionAndOkClosesIt()
+        Montrer()
+        Dim Vu As String = Nothing
+        Repondre(Sub(D)
+                     Vu = DirectCast(D, apropos).NumVer.Text
+                     DirectCast(D, apropos).BtnOk.PerformClick()
+                 End Sub)
+        F.MnuApropos.PerformClick()
+        Assert.IsTrue(F.Enabled)
+        Assert.AreEqual("Version : " & GetType(BM).Assembly.GetCustomAttributes(False).OfType(Of Reflection.AssemblyInformationalVersionAttribute).Single().InformationalVersion, Vu)
     End Sub
 
 End Class
