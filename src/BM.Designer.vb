@@ -277,7 +277,7 @@ Partial Class BM
         '
         'MainMnu
         '
-        Me.MainMnu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MnuFichier, Me.MnuInser, Me.MenuItem3, Me.MenuItem1})
+        Me.MainMnu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MnuFichier, Me.MnuInser, Me.MenuItem3, Me.MenuItem1, Me.MnuTest})
         '
         'MnuFichier
         '
@@ -472,7 +472,7 @@ Partial Class BM
         '
         'MnuTest
         '
-        Me.MnuTest.Index = -1
+        Me.MnuTest.Index = 4
         Me.MnuTest.Shortcut = System.Windows.Forms.Shortcut.CtrlT
         Me.MnuTest.Text = "Tester"
         '
@@ -481,11 +481,13 @@ Partial Class BM
         Me.BtnTest.Location = New System.Drawing.Point(328, 336)
         Me.BtnTest.Name = "BtnTest"
         Me.BtnTest.TabIndex = 6
+        Me.BtnTest.Text = "Tester"
         '
         'BM
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(576, 424)
+        Me.Controls.Add(Me.BtnTest)
         Me.Controls.Add(Me.CBMasque)
         Me.Controls.Add(Me.CBRetour)
         Me.Controls.Add(Me.PTout)

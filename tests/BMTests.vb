@@ -244,4 +244,25 @@ Public Class BMTests
         Assert.AreEqual("Version : " & GetType(BM).Assembly.GetCustomAttributes(False).OfType(Of Reflection.AssemblyInformationalVersionAttribute).Single().InformationalVersion, Vu)
     End Sub
 
+    <Test> Public Sub TesterRunsTheScriptThroughTheCommandInterpreter()
+        ' A cmd of the test's own, first on PATH, keeps a copy of the file it is given to run.
+        Dim Cmd As String = Path.Combine(Dossier, "cmd")
+        File.WriteAllText(Cmd, "#!/bin/sh" & vbLf & "cp ""$2"" vu.txt" & vbLf)
+        Process.Start("chmod", "+x " & Cmd).WaitForExit()
+        Dim Chemin As String = Environment.GetEnvironmentVariable("PATH")
+        Dim Courant As String = Environment.CurrentDirectory
+        Environment.SetEnvironmentVariable("PATH", Dossier & Path.PathSeparator & Chemin)
+        Environment.CurrentDirectory = Dossier
+        Try
+            Montrer()
+            F.TBBatch.Text = "echo 1"
+            F.MnuTest.PerformClick()
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Chemin)
+            Environment.CurrentDirectory = Courant
+        End Try
+        Assert.AreEqual("echo 1" & vbCrLf & "@pause", File.ReadAllText(Path.Combine(Dossier, "vu.txt")))
+        Assert.IsEmpty(Directory.GetFiles(Dossier, "test*.cmd"))
+    End Sub
+
 End Class
