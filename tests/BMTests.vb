@@ -140,9 +140,9 @@ Public Class BMTests
     End Sub
 
     <Test> Public Sub TheEditorTakesTypingDropsAndKeepsTheStatusBar()
-        Schema("d.bsch", "D", "Liste", "dir", "t" & vbTab & "/A:" & vbTab & "Attributs" & vbTab)
+        SchemaDir()
         Montrer()
-        Choisir("D")
+        Choisir("DIR")
         F.TBBatch.Focus()
         ' A key typed in the editor reaches it as a character message.
         Dim Touche As Message = Message.Create(F.TBBatch.Handle, &H102, New IntPtr(AscW("a"c)), IntPtr.Zero)
@@ -206,9 +206,9 @@ Public Class BMTests
     <Test> Public Sub InsertPutsTimesDatesAndPathsWhereTheFocusIs()
         Dim Programme As String = Path.Combine(Dossier, "p r.exe")
         File.WriteAllText(Programme, "")
-        Schema("d.bsch", "D", "Liste", "dir", "t" & vbTab & "/A:" & vbTab & "Attributs" & vbTab)
+        SchemaDir()
         Montrer()
-        Choisir("D")
+        Choisir("DIR")
         F.ActiveControl = F.TBBatch
         F.MnuHeure2.PerformClick()
         F.TBBatch.SelectedText = " "
