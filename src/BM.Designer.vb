@@ -360,7 +360,7 @@ Partial Class BM
         'MenuItem2
         '
         Me.MenuItem2.Index = 6
-        Me.MenuItem2.Text = "--"
+        Me.MenuItem2.Text = "-"
         '
         'MnuDate5
         '

@@ -53,7 +53,7 @@ Public Class BM
 
         ' This key (schema folder name, then schema file name) is the same one OuvrirPCom reads,
         ' so values saved here prefill the options the next time that schema is selected.
-        With Registry.CurrentUser.CreateSubKey("Software").CreateSubKey("CalteVia").CreateSubKey("BatchMaker").CreateSubKey(FI.Directory.Name).CreateSubKey(FI.Name)
+        With Registry.CurrentUser.CreateSubKey("Software\CalteVia\BatchMaker\" & FI.Directory.Name & "\" & FI.Name)
             For Each OneCtrl In POptions.Controls
                 Select Case OneCtrl.Name
                     Case "RecC"
@@ -105,9 +105,9 @@ Public Class BM
             Next
             TBBatch.SelectionStart = TDep
         End If
-        ' A CRLF is prefixed only when Retour is on, the script is not empty and it does not
-        ' already end with a line feed.
-        TBBatch.SelectedText = IIf(CBRetour.Checked AndAlso TBBatch.Text.Length > 0 AndAlso Not Strings.Right(TBBatch.Text, 1) = vbLf, vbCrLf, "") & Com
+        ' A CRLF is prefixed only when Retour is on, the script is not empty and the text before
+        ' the caret does not already end with a line feed.
+        TBBatch.SelectedText = IIf(CBRetour.Checked AndAlso TBBatch.Text.Length > 0 AndAlso Not Strings.Right(Strings.Left(TBBatch.Text, TBBatch.SelectionStart), 1) = vbLf, vbCrLf, "") & Com
 
     End Sub
     Public Sub AjCtrlCB(ByVal ACCBIntitule As String, Optional ByVal ACCBChecked As Boolean = False, Optional ByVal ACCBOblig As Boolean = False)
@@ -197,9 +197,12 @@ Public Class BM
 
         ReDim SComL(-1)
 
+        ' A schema that cannot be opened leaves the panel empty: EOF would fail on every pass.
+        If Err.Number <> 0 Then Exit Sub
+
         Dim FI As New FileInfo(OPCChemin)
 
-        Dim Clef As RegistryKey = Registry.CurrentUser.CreateSubKey("Software").CreateSubKey("CalteVia").CreateSubKey("BatchMaker").CreateSubKey(FI.Directory.Name).CreateSubKey(FI.Name)
+        Dim Clef As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\CalteVia\BatchMaker\" & FI.Directory.Name & "\" & FI.Name)
 
         Do While Not EOF(FF)
 
@@ -217,8 +220,8 @@ Public Class BM
 
                 If ALigne(3).Length = 0 Then ALigne(3) = ""
 
-                ' Every line containing a tab appends its switch here, whether or not its kind
-                ' creates a control.
+                ' Every line containing a tab appends its switch here; a kind that creates no
+                ' control takes it back, so SComL keeps one switch per control.
                 ReDim Preserve SComL(SComL.Length)
                 SComL(SComL.Length - 1) = ALigne(1)
 
@@ -238,6 +241,8 @@ Public Class BM
                         AjCtrlCB(ALigne(2), Clef.GetValue(ALigne(1), ALigne(3).ToLower = "c"), False)
                     Case "!c"
                         AjCtrlCB(ALigne(2), Clef.GetValue(ALigne(1), ALigne(3).ToLower = "c"), True)
+                    Case Else
+                        ReDim Preserve SComL(SComL.Length - 2)
                 End Select
 
             ElseIf POptions.Controls.Count > 0 Then
@@ -257,8 +262,8 @@ Public Class BM
         FileClose(TF)
 
         ' Loads the .rtf with the same base name as the schema if one exists.
-        If File.Exists(OPCChemin.Replace(".bsch", ".rtf")) Then
-            RTBDesc.LoadFile(OPCChemin.Replace(".bsch", ".rtf"))
+        If File.Exists(Path.ChangeExtension(OPCChemin, ".rtf")) Then
+            RTBDesc.LoadFile(Path.ChangeExtension(OPCChemin, ".rtf"))
         Else
             RTBDesc.Rtf = "{\rtf1\ansi\ansicpg1252\deff0\deflang1036{\fonttbl{\f0\fswiss\fcharset0 Arial;}}{\colortbl ;\red130\green130\blue130;}\viewkind4\uc1\pard\qc\cf1\b\f0\fs18 Aucune description n'est disponible pour cette fonction\cf0\b0\fs20\par}"
         End If
@@ -273,13 +278,16 @@ Public Class BM
         FileOpen(FF, ALChemin, OpenMode.Input, OpenAccess.Read)
 
         ' A schema's first three lines are name, description and command text. A file with fewer
-        ' lines makes LineInput throw past end of file.
-        NouI.Text = LineInput(FF)
-        NouI.SubItems.Add(LineInput(FF))
-        NouI.SubItems.Add(LineInput(FF))
-        NouI.SubItems.Add(ALChemin)
+        ' lines makes LineInput throw past end of file, and is not listed.
+        Try
+            NouI.Text = LineInput(FF)
+            NouI.SubItems.Add(LineInput(FF))
+            NouI.SubItems.Add(LineInput(FF))
+            NouI.SubItems.Add(ALChemin)
 
-        LVListe.Items.Add(NouI)
+            LVListe.Items.Add(NouI)
+        Catch ex As EndOfStreamException
+        End Try
 
         Dim TF() As Integer = {FF}
         FileClose(TF)
@@ -301,9 +309,9 @@ Public Class BM
     Private Sub MnuOuvrir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOuvrir.Click
         Dim Ligne As String = ""
         Dim FF As Integer = FreeFile()
-        TBBatch.Text = ""
         ' A result of 1 is DialogResult.OK.
         If OFD.ShowDialog = 1 Then
+            TBBatch.Text = ""
             FileOpen(FF, OFD.FileName, OpenMode.Input, OpenAccess.Read)
             While Not EOF(FF)
                 Ligne = LineInput(FF)
@@ -394,7 +402,7 @@ Public Class BM
     End Sub
 
     Private Sub TBBatch_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TBBatch.DragEnter
-        e.Effect = DragDropEffects.Move
+        e.Effect = DragDropEffects.Copy
     End Sub
 
     Private Sub TBBatch_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TBBatch.DragDrop

@@ -66,6 +66,8 @@ Public Class BMTests
         Schema("a.bsch", "A", "Premier", "cmda")
         Schema("b.BSCH", "B", "Second", "cmdb")
         Schema("c.txt", "C", "Autre", "cmdc")
+        ' A file of fewer than three lines is no schema, and the others are still listed.
+        Schema("0.bsch", "Z", "Court")
         Montrer()
         Dim Noms = F.LVListe.Items.Cast(Of ListViewItem).Select(Function(I) I.Text & "|" & I.SubItems(1).Text & "|" & I.SubItems(2).Text).OrderBy(Function(T) T).ToArray()
         Assert.AreEqual({"A|Premier|cmda", "B|Second|cmdb"}, Noms)
@@ -89,6 +91,10 @@ Public Class BMTests
         Assert.IsFalse(DirectCast(F.POptions.Controls(0), CheckBox).Checked)
         Assert.AreEqual(Color.Red, F.POptions.Controls(0).ForeColor)
         StringAssert.Contains("Aucune description", F.RTBDesc.Text)
+        ' A schema gone since it was listed leaves the panel empty.
+        File.Delete(Path.Combine(Dossier, "d.bsch"))
+        Choisir("D")
+        Assert.AreEqual(0, F.POptions.Controls.Count)
     End Sub
 
     <Test> Public Sub AddWritesTheCommandAndKeepsTheValuesForNextTime()
@@ -121,10 +127,10 @@ Public Class BMTests
         Montrer()
         Choisir("DIR")
         DirectCast(Controle("RecC", 1), CheckBox).Checked = False
-        F.TBBatch.Text = "a" & vbCrLf & "b"
+        F.TBBatch.Text = "a" & vbCrLf & "b" & vbCrLf
         F.TBBatch.SelectionStart = 0
         F.BTNAjouter.PerformClick()
-        Assert.AreEqual("a" & vbCrLf & "dir" & vbCrLf & "b", F.TBBatch.Text)
+        Assert.AreEqual("a" & vbCrLf & "dir" & vbCrLf & "b" & vbCrLf, F.TBBatch.Text)
         ' Without Retour the command follows the text; a value of quotes only adds nothing.
         F.CBRetour.Checked = False
         F.TBBatch.Text = "x"
@@ -153,6 +159,10 @@ Public Class BMTests
         Assert.AreEqual("6 octets", F.StatBar.Panels(1).Text)
         F.TBBatch.Select(F.TBBatch.Text.Length, 0)
         Dim Depot As New DataObject(DataFormats.FileDrop, New String() {"/a b", "/c"})
+        ' Dropped files are copied, never moved: the source keeps them.
+        Dim Entree As New DragEventArgs(Depot, 0, 0, 0, DragDropEffects.Copy Or DragDropEffects.Move, DragDropEffects.None)
+        GetType(Control).GetMethod("OnDragEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TBBatch, {Entree})
+        Assert.AreEqual(DragDropEffects.Copy, Entree.Effect)
         GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.TBBatch, {New DragEventArgs(Depot, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
         Assert.AreEqual("l1" & vbCrLf & "l2/a b /c", F.TBBatch.Text)
         ' Enter clicks Add outside the editor, and types a new line in it.
@@ -180,6 +190,10 @@ Public Class BMTests
         Assert.AreEqual("echo 3", File.ReadAllText(Script))
         File.WriteAllText(Script, "un" & vbLf & "deux")
         Repondre(Sub(D) D.AcceptButton.PerformClick())
+        F.MnuOuvrir.PerformClick()
+        Assert.AreEqual("un" & vbCrLf & "deux", F.TBBatch.Text)
+        ' Cancelling Open keeps the script.
+        Repondre(Sub(D) D.CancelButton.PerformClick())
         F.MnuOuvrir.PerformClick()
         Assert.AreEqual("un" & vbCrLf & "deux", F.TBBatch.Text)
     End Sub
