@@ -57,8 +57,7 @@ Public Class BM
             For Each OneCtrl In POptions.Controls
                 Select Case OneCtrl.Name
                     Case "RecC"
-                        ActCB = New CheckBox
-                        ActCB = OneCtrl
+                                    ActCB = OneCtrl
                         If ActCB.Checked Then Com = Com & " " & SComL(FC)
                         ' Boolean.GetHashCode stores True as 1 and False as 0. These are read back
                         ' through the Boolean parameter of AjCtrlCB.
@@ -90,8 +89,7 @@ Public Class BM
             .Close()
         End With
 
-        Dim TF() As Integer = {FF}
-        FileClose(TF)
+        FileClose(FF)
 
         ' Moves the caret to the end of the current line so the command is never inserted
         ' mid-line. If no CR or LF follows the caret, the loop ends with TDep equal to the text
@@ -258,8 +256,7 @@ Public Class BM
         Clef.Close()
         Clef = Nothing
 
-        Dim TF() As Integer = {FF}
-        FileClose(TF)
+        FileClose(FF)
 
         ' Loads the .rtf with the same base name as the schema if one exists.
         If File.Exists(Path.ChangeExtension(OPCChemin, ".rtf")) Then
@@ -289,8 +286,7 @@ Public Class BM
         Catch ex As EndOfStreamException
         End Try
 
-        Dim TF() As Integer = {FF}
-        FileClose(TF)
+        FileClose(FF)
 
     End Sub
 
@@ -318,8 +314,7 @@ Public Class BM
                 ' Lines are rejoined with CRLF and no trailing line break.
                 TBBatch.Text = TBBatch.Text & IIf(TBBatch.Text.Length > 0, vbCrLf, "") & Ligne
             End While
-            Dim TF() As Integer = {FF}
-            FileClose(TF)
+            FileClose(FF)
             ' Keeps Enregistrer pointed at the file just opened.
             SFD.FileName = OFD.FileName
             Me.Text = "BatchMaker (" & SFD.FileName & ")"
@@ -344,8 +339,7 @@ Public Class BM
             FileOpen(FF, SFD.FileName, OpenMode.Output, OpenAccess.Write)
             ' Print adds no line terminator, so the file ends exactly where the text ends.
             Print(FF, TBBatch.Text)
-            Dim TF() As Integer = {FF}
-            FileClose(TF)
+            FileClose(FF)
             OFD.FileName = SFD.FileName
             Me.Text = "BatchMaker (" & SFD.FileName & ")"
         End If
@@ -358,8 +352,7 @@ Public Class BM
         If SFD.FileName <> "" Then
             FileOpen(FF, SFD.FileName, OpenMode.Output, OpenAccess.Write)
             Print(FF, TBBatch.Text)
-            Dim TF() As Integer = {FF}
-            FileClose(TF)
+            FileClose(FF)
         Else
             Call MnuEnrSous_Click(sender, e)
         End If
@@ -375,8 +368,7 @@ Public Class BM
         FileOpen(FF, Ch, OpenMode.Output, OpenAccess.Write)
         ' The trailing @pause keeps the console open so the output can be read.
         Print(FF, TBBatch.Text & vbCrLf & "@pause")
-        Dim TF() As Integer = {FF}
-        FileClose(TF)
+        FileClose(FF)
         ' Wait is True, so the file is deleted only after the script finishes.
         Shell(Ch, AppWinStyle.NormalFocus, True)
         Kill(Ch)
