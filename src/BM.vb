@@ -2,7 +2,6 @@ Option Explicit On
 
 Imports Microsoft.Win32
 Imports System.IO
-Imports System.Security.Cryptography
 
 Public Class BM
 
@@ -184,7 +183,6 @@ Public Class BM
         Dim FF As Integer
         Dim ALigneBrut As String
         Dim ALigne() As String
-        Dim HMd5 As MD5CryptoServiceProvider
 
         FF = FreeFile()
         FileOpen(FF, OPCChemin, OpenMode.Input)
@@ -222,8 +220,6 @@ Public Class BM
                 ' control takes it back, so SComL keeps one switch per control.
                 ReDim Preserve SComL(SComL.Length)
                 SComL(SComL.Length - 1) = ALigne(1)
-
-                HMd5 = New MD5CryptoServiceProvider
 
                 Select Case ALigne(0).ToLower
                     Case "t"
