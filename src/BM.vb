@@ -301,8 +301,7 @@ Public Class BM
     Private Sub MnuOuvrir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOuvrir.Click
         Dim Ligne As String = ""
         Dim FF As Integer = FreeFile()
-        ' A result of 1 is DialogResult.OK.
-        If OFD.ShowDialog = 1 Then
+        If OFD.ShowDialog = DialogResult.OK Then
             TBBatch.Text = ""
             FileOpen(FF, OFD.FileName, OpenMode.Input, OpenAccess.Read)
             While Not EOF(FF)
@@ -322,16 +321,16 @@ Public Class BM
         If Me.ActiveControl.Name = "RecT" Then
             ' In an option field the whole text is replaced with the quoted path. In the editor
             ' the path is inserted at the caret.
-            If OFDAcc.ShowDialog() = 1 Then Me.ActiveControl.Text = Chr(34) & OFDAcc.FileName & Chr(34)
+            If OFDAcc.ShowDialog() = DialogResult.OK Then Me.ActiveControl.Text = Chr(34) & OFDAcc.FileName & Chr(34)
         ElseIf Me.ActiveControl.Name = "TBBatch" Then
-            If OFDAcc.ShowDialog() = 1 Then TBBatch.SelectedText = Chr(34) & OFDAcc.FileName & Chr(34)
+            If OFDAcc.ShowDialog() = DialogResult.OK Then TBBatch.SelectedText = Chr(34) & OFDAcc.FileName & Chr(34)
         End If
     End Sub
 
     Private Sub MnuEnrSous_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuEnrSous.Click
         Dim FF As Integer
         FF = FreeFile()
-        If SFD.ShowDialog = 1 Then
+        If SFD.ShowDialog = DialogResult.OK Then
             FileOpen(FF, SFD.FileName, OpenMode.Output, OpenAccess.Write)
             ' Print adds no line terminator, so the file ends exactly where the text ends.
             Print(FF, TBBatch.Text)
