@@ -66,13 +66,13 @@ Public Class BM
                         ActTB = OneCtrl
                         ' A value made only of double quotes counts as empty and adds nothing to
                         ' the command.
-                        If ActTB.Text.Trim(Chr(34)).Length > 0 Then
+                        If ActTB.Text.Trim(ControlChars.Quote).Length > 0 Then
                             ' A value containing a space is wrapped in quotes, and the control
                             ' itself is updated. For example, C:\My Files becomes "C:\My Files",
                             ' and that quoted form is also what gets saved.
                             If UBound(Split(ActTB.Text, " ")) > 0 Then
-                                If Not Strings.Left(ActTB.Text, 1) = Chr(34) Then ActTB.Text = Chr(34) & ActTB.Text
-                                If Not Strings.Right(ActTB.Text, 1) = Chr(34) Then ActTB.Text = ActTB.Text & Chr(34)
+                                If Not Strings.Left(ActTB.Text, 1) = ControlChars.Quote Then ActTB.Text = ControlChars.Quote & ActTB.Text
+                                If Not Strings.Right(ActTB.Text, 1) = ControlChars.Quote Then ActTB.Text = ActTB.Text & ControlChars.Quote
                             End If
                             ' The switch and the value are joined with no separator, so the
                             ' schema's switch text must carry any needed space or colon.
@@ -96,7 +96,7 @@ Public Class BM
         If TBBatch.SelectionStart > -1 Then
             Dim TDep As Long
             For TDep = TBBatch.SelectionStart To TBBatch.Text.Length - 1
-                If TBBatch.Text.Substring(TDep, 1) = vbCrLf Or TBBatch.Text.Substring(TDep, 1) = Chr(10) Or TBBatch.Text.Substring(TDep, 1) = Chr(13) Then
+                If TBBatch.Text.Substring(TDep, 1) = vbCrLf Or TBBatch.Text.Substring(TDep, 1) = vbLf Or TBBatch.Text.Substring(TDep, 1) = vbCr Then
                     Exit For
                 End If
             Next
@@ -321,9 +321,9 @@ Public Class BM
         If Me.ActiveControl.Name = "RecT" Then
             ' In an option field the whole text is replaced with the quoted path. In the editor
             ' the path is inserted at the caret.
-            If OFDAcc.ShowDialog() = DialogResult.OK Then Me.ActiveControl.Text = Chr(34) & OFDAcc.FileName & Chr(34)
+            If OFDAcc.ShowDialog() = DialogResult.OK Then Me.ActiveControl.Text = ControlChars.Quote & OFDAcc.FileName & ControlChars.Quote
         ElseIf Me.ActiveControl.Name = "TBBatch" Then
-            If OFDAcc.ShowDialog() = DialogResult.OK Then TBBatch.SelectedText = Chr(34) & OFDAcc.FileName & Chr(34)
+            If OFDAcc.ShowDialog() = DialogResult.OK Then TBBatch.SelectedText = ControlChars.Quote & OFDAcc.FileName & ControlChars.Quote
         End If
     End Sub
 
