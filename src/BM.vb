@@ -81,7 +81,7 @@ Public Class BM
                         ' Text values are stored under switch plus position, which matches the
                         ' name OuvrirPCom reads. Two text fields with the same switch therefore
                         ' keep separate values. Checkboxes are stored under the switch alone.
-                        .SetValue(SComL(FC) & CStr(FC), ActTB.Text)
+                        .SetValue(SComL(FC) & FC, ActTB.Text)
                         FC = FC + 1
                 End Select
             Next
@@ -226,9 +226,9 @@ Public Class BM
                         ' SComL.Length - 1 is this line's position, which is the same index
                         ' BTNAjouter_Click uses when saving. The schema's fourth field is the
                         ' default.
-                        AjCtrlTB(ALigne(2), Clef.GetValue(ALigne(1) & CStr(SComL.Length - 1), ALigne(3)), False)
+                        AjCtrlTB(ALigne(2), Clef.GetValue(ALigne(1) & SComL.Length - 1, ALigne(3)), False)
                     Case "!t"
-                        AjCtrlTB(ALigne(2), Clef.GetValue(ALigne(1) & CStr(SComL.Length - 1), ALigne(3)), True)
+                        AjCtrlTB(ALigne(2), Clef.GetValue(ALigne(1) & SComL.Length - 1, ALigne(3)), True)
                     Case "c"
                         ' The default is checked when the fourth field is "c" in any case. A
                         ' stored 0/1 value overrides it.
