@@ -56,7 +56,7 @@ Public Class BM
             For Each OneCtrl In POptions.Controls
                 Select Case OneCtrl.Name
                     Case "RecC"
-                                    ActCB = OneCtrl
+                        ActCB = OneCtrl
                         If ActCB.Checked Then Com = Com & " " & SComL(FC)
                         ' Boolean.GetHashCode stores True as 1 and False as 0. These are read back
                         ' through the Boolean parameter of AjCtrlCB.
